@@ -54,10 +54,10 @@ Public Class Cryptography
         ' reducing mod 95, then shifting back to the range of 32 to 126.  These values all represent alphanumeric
         ' or usual punctuation values.
         For i = 0 To cOriginals.GetUpperBound(0)
-            iOriginal = Asc(cOriginals(i))
+            iOriginal = AscW(cOriginals(i))
             If iOriginal > 31 And iOriginal < 127 Then iOriginal = (iOriginal - 32 + iKey + 95) Mod 95 + 32
 
-            sCiphertext.Append(Chr(iOriginal))
+            sCiphertext.Append(ChrW(iOriginal))
         Next
 
         Return sCiphertext.ToString
