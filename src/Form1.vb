@@ -53,7 +53,7 @@ Public Class Form1
 
         ' Test if data has been placed into the Ciphertext box.  If so, attempt to decrypt data.
         ' If not, proceed to an error message.
-        If txtCiphertext.Text.Trim.Length > 0 Then
+        If txtCiphertext.Text.Length > 0 Then
             ' Test if key is acceptable, using the same process as most RNGs, range of [2, 93].
             If ValidateKey(txtKey.Text.Trim) Then
                 ' Instantiate a new encryption object, only one instance is needed.
@@ -61,7 +61,7 @@ Public Class Form1
                 myDecrypt.Key = txtKey.Text.Trim
 
                 ' Decrypt the ciphertext and place in the Plaintext box.  Clear the ciphertext box.
-                txtPlaintext.Text = myDecrypt.Decrypt(txtCiphertext.Text.Trim)
+                txtPlaintext.Text = myDecrypt.Decrypt(txtCiphertext.Text)
                 txtCiphertext.Clear()
             Else
                 MessageBox.Show("You have entered an invalid key.", "Error!", MessageBoxButtons.OK, MessageBoxIcon.Error)

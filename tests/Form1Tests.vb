@@ -73,6 +73,12 @@ Public Class Form1Tests
         Fill("", "Mjqqt1%\twqi&", "5")
         Click("btnDecrypt")
         Assert.AreEqual(New String() {"Hello, World!", "", "5"}, Boxes())
+        Fill("", " f ", "5")
+        Click("btnDecrypt")
+        Assert.AreEqual(New String() {"zaz", "", "5"}, Boxes())
+        Fill("", " ", "5")
+        Click("btnDecrypt")
+        Assert.AreEqual(New String() {"z", "", "5"}, Boxes())
     End Sub
 
     <Test>
