@@ -25,7 +25,7 @@ Public Class Form1
     End Sub
 
     Private Sub btnEncrypt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEncrypt.Click
-        Dim myEncrpyt As Cryptography
+        Dim myEncrypt As Cryptography
 
         ' Test if data has been placed into the Plaintext box.  If so, attempt to encrypt data.
         ' If not, proceed to an error message.
@@ -33,11 +33,11 @@ Public Class Form1
             ' Test if key is acceptable, using the same process as most RNGs, range of [2, 93].
             If ValidateKey(txtKey.Text.Trim) Then
                 ' Instantiate a new encryption object, only one instance is needed.
-                myEncrpyt = New Cryptography
-                myEncrpyt.Key = txtKey.Text.Trim
+                myEncrypt = New Cryptography
+                myEncrypt.Key = txtKey.Text.Trim
 
                 ' Encrypt the plaintext and place in the Ciphertext box.  Clear the plaintext box.
-                txtCiphertext.Text = myEncrpyt.Encrypt(txtPlaintext.Text.Trim)
+                txtCiphertext.Text = myEncrypt.Encrypt(txtPlaintext.Text.Trim)
                 txtPlaintext.Clear()
             Else
                 MessageBox.Show("You have entered an invalid key.", "Error!", MessageBoxButtons.OK, MessageBoxIcon.Error)
